@@ -30,6 +30,16 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Setup the application on launch
 
+        ' 1. record the install month on the first start, and ask an unregistered copy to register
+        If My.Settings.installmonth = 0 Then
+            My.Settings.installmonth = Date.Now.Month
+        End If
+        If My.Settings.registered = "no" Then
+            RegisterForm.Show()
+        Else
+            Me.Button5.Visible = False
+        End If
+
         ' 2. set up the shelf life timer interval
         If My.Settings.datimerinterval = Nothing Or My.Settings.datimerinterval = 0 Then
             Timer1.Interval = 30000
@@ -236,7 +246,7 @@ Public Class Form1
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' Go back to the previous content item in the list
         Try
-            If Me.ListBox1.Items.Count >= 0 Then
+            If Me.ListBox1.Items.Count > 0 Then
                 globalhelpitemcount = globalhelpitemcount - 1
                 ' Stepping back from index 0 wraps to the last item.
                 If globalhelpitemcount < 0 Then

@@ -8,7 +8,7 @@ Public Class RegisterForm
             Dim month_ As Integer = now.Month
             Dim installmon As Integer = My.Settings.installmonth
             ' Only month numbers are compared: installmonth 3 and a date in April give 4 ≠ 3, so
-            ' the close is cancelled. The default 0 never matches 1–12.
+            ' the close is cancelled.
             If Not installmon = month_ Then
                 e.Cancel = True
             End If
