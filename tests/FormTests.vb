@@ -75,7 +75,7 @@ Public Class FormTests
     Public Sub WebAddressIsDownloadedAndSplitOnCrLf()
         Dim server As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         server.Start()
-        Dim serving = Threading.Tasks.Task.Run(
+        Threading.Tasks.Task.Run(
             Sub()
                 Using client = server.AcceptTcpClient(), stream = client.GetStream()
                     Dim request As New StreamReader(stream)
