@@ -20,10 +20,10 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Index of the next item Timer1 will show. After a reload it can exceed the list size, so
-    ''' every user wraps it before selecting.
+    ''' Index of the item last shown, -1 before the first. After a reload it can exceed the list
+    ''' size, so every user wraps it before selecting.
     ''' </summary>
-    Private globalhelpitemcount As Integer = 0
+    Private globalhelpitemcount As Integer = -1
     Private datimerinterval As Integer = 30000
     Private datimetoshowball As Integer = 1000
 
@@ -103,7 +103,7 @@ Public Class Form1
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         'Open file dialog click
-        Me.OpenFileDialog1.ShowDialog()
+        If Me.OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         Dim path As String = Me.OpenFileDialog1.FileName
 
@@ -142,8 +142,9 @@ Public Class Form1
         ' Show a ballooon message with the next item in the content file
         If Me.ListBox1.Items.Count > 0 Then
 
-            ' Wrap before selecting, since a reload may have shortened the list below the saved
-            ' index.
+            ' Same stepping as the Next button: advance, then wrap before selecting, since a reload
+            ' may have shortened the list below the saved index.
+            globalhelpitemcount = globalhelpitemcount + 1
             If globalhelpitemcount >= Me.ListBox1.Items.Count Then
                 globalhelpitemcount = 0
             End If
@@ -152,8 +153,6 @@ Public Class Form1
 
             ' The timeout is a request. The OS may clamp or ignore it.
             Me.NotifyIcon1.ShowBalloonTip(datimetoshowball)
-            ' Incrementing after showing leaves the index on the next item to display.
-            globalhelpitemcount = globalhelpitemcount + 1
         End If
 
         ' Code to check if the file has been updated to re-load the content information
@@ -248,8 +247,9 @@ Public Class Form1
         Try
             If Me.ListBox1.Items.Count > 0 Then
                 globalhelpitemcount = globalhelpitemcount - 1
-                ' Stepping back from index 0 wraps to the last item.
-                If globalhelpitemcount < 0 Then
+                ' Stepping back from index 0, or from past the end of a shortened list, wraps to the
+                ' last item.
+                If globalhelpitemcount < 0 OrElse globalhelpitemcount >= Me.ListBox1.Items.Count Then
                     globalhelpitemcount = Me.ListBox1.Items.Count - 1
                 End If
                 Me.ListBox1.SetSelected(globalhelpitemcount, True)

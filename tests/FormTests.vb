@@ -37,6 +37,15 @@ Public Class FormTests
         Return form.ListBox1.Items.Cast(Of String)().ToArray()
     End Function
 
+    ' Runs an action that opens a modal dialog, which a timer inside its loop closes unanswered.
+    Private Shared Sub CloseDialogDuring(action As Action)
+        Dim answer As New Timer With {.Interval = 200}
+        AddHandler answer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Modal).Close()
+        answer.Start()
+        action()
+        answer.Stop()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Forms.Form1 = Nothing
         Forms.RegisterForm = Nothing
@@ -93,6 +102,15 @@ Public Class FormTests
     End Sub
 
     <Fact>
+    Public Sub CancelledBrowseKeepsLoadedContentAndPath()
+        File.WriteAllLines(content, {"one"})
+        Dim form = Start(content)
+        CloseDialogDuring(AddressOf form.Button1.PerformClick)
+        Assert.Equal(content, Settings.pathc)
+        Assert.Equal({"one"}, Entries(form))
+    End Sub
+
+    <Fact>
     Public Sub TimerShowsNextEntryAndWrapsAfterLast()
         File.WriteAllLines(content, {"one", "two"})
         Dim form = Start(content)
@@ -116,17 +134,18 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub PreviousNextAndDoubleClickStepAndWrap()
+    Public Sub PreviousNextAndDoubleClickStepFromShownEntryAndWrap()
         File.WriteAllLines(content, {"one", "two", "three"})
         Dim form = Start(content)
         Dim shown As New List(Of String)
-        For Each stepping In New Action() {AddressOf form.Button2.PerformClick, AddressOf form.Button2.PerformClick,
+        For Each stepping In New Action() {Sub() Raise(form, "Timer1_Tick"), AddressOf form.Button4.PerformClick, AddressOf form.Button2.PerformClick,
+                                            AddressOf form.Button2.PerformClick, AddressOf form.Button2.PerformClick,
                                             AddressOf form.Button4.PerformClick, AddressOf form.Button4.PerformClick,
                                             Sub() Raise(form, "NotifyIcon1_MouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))}
             stepping()
             shown.Add(form.NotifyIcon1.BalloonTipText)
         Next
-        Assert.Equal({"three", "two", "three", "one", "two"}, shown)
+        Assert.Equal({"one", "two", "one", "three", "two", "three", "one", "two"}, shown)
     End Sub
 
     <Fact>
@@ -167,12 +186,7 @@ Public Class FormTests
         Start("")
         Dim register = Forms.RegisterForm
         register.TextBox1.Text = "000-000-000-AAA"
-        ' The invalid number's MsgBox is modal: a timer inside its loop answers it.
-        Dim answer As New Timer With {.Interval = 200}
-        AddHandler answer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Modal).Close()
-        answer.Start()
-        register.Button1.PerformClick()
-        answer.Stop()
+        CloseDialogDuring(AddressOf register.Button1.PerformClick)
         register.Close()
         Assert.Equal("no", Settings.registered)
         Assert.True(register.Visible)
