@@ -23,7 +23,7 @@ Public Class Form1
     ''' Index of the item last shown, -1 before the first. After a reload it can exceed the list
     ''' size, so every user wraps it before selecting.
     ''' </summary>
-    Private globalhelpitemcount As Integer = -1
+    Private shownItemIndex As Integer = -1
     Private datimerinterval As Integer = 30000
     Private datimetoshowball As Integer = 1000
 
@@ -144,11 +144,11 @@ Public Class Form1
 
             ' Same stepping as the Next button: advance, then wrap before selecting, since a reload
             ' may have shortened the list below the saved index.
-            globalhelpitemcount = globalhelpitemcount + 1
-            If globalhelpitemcount >= Me.ListBox1.Items.Count Then
-                globalhelpitemcount = 0
+            shownItemIndex = shownItemIndex + 1
+            If shownItemIndex >= Me.ListBox1.Items.Count Then
+                shownItemIndex = 0
             End If
-            Me.ListBox1.SetSelected(globalhelpitemcount, True)
+            Me.ListBox1.SetSelected(shownItemIndex, True)
             Me.NotifyIcon1.BalloonTipText = Me.ListBox1.SelectedItem.ToString
 
             ' The timeout is a request. The OS may clamp or ignore it.
@@ -231,11 +231,11 @@ Public Class Form1
         'Go to next content item
         If Me.ListBox1.Items.Count > 0 Then
             ' Advance first, then show. From the last item this wraps to index 0.
-            globalhelpitemcount = globalhelpitemcount + 1
-            If globalhelpitemcount >= Me.ListBox1.Items.Count Then
-                globalhelpitemcount = 0
+            shownItemIndex = shownItemIndex + 1
+            If shownItemIndex >= Me.ListBox1.Items.Count Then
+                shownItemIndex = 0
             End If
-            Me.ListBox1.SetSelected(globalhelpitemcount, True)
+            Me.ListBox1.SetSelected(shownItemIndex, True)
             Me.NotifyIcon1.BalloonTipText = Me.ListBox1.SelectedItem.ToString
 
             Me.NotifyIcon1.ShowBalloonTip(datimetoshowball)
@@ -246,13 +246,13 @@ Public Class Form1
         ' Go back to the previous content item in the list
         Try
             If Me.ListBox1.Items.Count > 0 Then
-                globalhelpitemcount = globalhelpitemcount - 1
+                shownItemIndex = shownItemIndex - 1
                 ' Stepping back from index 0, or from past the end of a shortened list, wraps to the
                 ' last item.
-                If globalhelpitemcount < 0 OrElse globalhelpitemcount >= Me.ListBox1.Items.Count Then
-                    globalhelpitemcount = Me.ListBox1.Items.Count - 1
+                If shownItemIndex < 0 OrElse shownItemIndex >= Me.ListBox1.Items.Count Then
+                    shownItemIndex = Me.ListBox1.Items.Count - 1
                 End If
-                Me.ListBox1.SetSelected(globalhelpitemcount, True)
+                Me.ListBox1.SetSelected(shownItemIndex, True)
                 Me.NotifyIcon1.BalloonTipText = Me.ListBox1.SelectedItem.ToString
 
                 Me.NotifyIcon1.ShowBalloonTip(datimetoshowball)
@@ -324,11 +324,11 @@ Public Class Form1
         'Go to next content item on a mouse double click
         If Me.ListBox1.Items.Count > 0 Then
             ' Same stepping as the Next button: advance, wrap to 0 past the end, then show.
-            globalhelpitemcount = globalhelpitemcount + 1
-            If globalhelpitemcount >= Me.ListBox1.Items.Count Then
-                globalhelpitemcount = 0
+            shownItemIndex = shownItemIndex + 1
+            If shownItemIndex >= Me.ListBox1.Items.Count Then
+                shownItemIndex = 0
             End If
-            Me.ListBox1.SetSelected(globalhelpitemcount, True)
+            Me.ListBox1.SetSelected(shownItemIndex, True)
             Me.NotifyIcon1.BalloonTipText = Me.ListBox1.SelectedItem.ToString
 
             Me.NotifyIcon1.ShowBalloonTip(datimetoshowball)
