@@ -282,27 +282,27 @@ Public Class Form1
         ' BalloonTipText Format example -> ***App.name*** ***App.subscript*** Click Here To Find Out More--> followed by a link to an .aspx page ending in ?aid=1
         ' Get all after http://
         If Me.NotifyIcon1.BalloonTipText.Contains("http://") Then
-            Dim strtext As String = Me.NotifyIcon1.BalloonTipText
-            Dim rif As Integer
-            rif = strtext.IndexOf("http://")
-            Dim rlen As Integer
-            rlen = strtext.Length - rif
-            Dim res As String
-            res = strtext.Substring(rif, rlen)
+            Dim balloonText As String = Me.NotifyIcon1.BalloonTipText
+            Dim urlStart As Integer
+            urlStart = balloonText.IndexOf("http://")
+            Dim urlLength As Integer
+            urlLength = balloonText.Length - urlStart
+            Dim urlText As String
+            urlText = balloonText.Substring(urlStart, urlLength)
             ' Get all before .aspx?aid=1 and include .aspx?aid=1
-            Dim rlen2 As Integer
-            rlen2 = res.IndexOf(".aspx?aid=") + 15
-            If res.IndexOf(".aspx?aid=") < 0 OrElse rlen2 > res.Length Then
-                rlen2 = res.Length
+            Dim urlEnd As Integer
+            urlEnd = urlText.IndexOf(".aspx?aid=") + 15
+            If urlText.IndexOf(".aspx?aid=") < 0 OrElse urlEnd > urlText.Length Then
+                urlEnd = urlText.Length
             End If
-            Dim res2Url As String
-            res2Url = res.Remove(rlen2, res.Length - rlen2)
+            Dim url As String
+            url = urlText.Remove(urlEnd, urlText.Length - urlEnd)
             If My.Settings.openwebsites = True Then
                 Try
                     Dim target As Uri = Nothing
                     ' Only absolute http URIs are launched. Text that fails to parse as a URI
                     ' opens nothing.
-                    If Uri.TryCreate(res2Url, UriKind.Absolute, target) AndAlso target.Scheme = Uri.UriSchemeHttp Then
+                    If Uri.TryCreate(url, UriKind.Absolute, target) AndAlso target.Scheme = Uri.UriSchemeHttp Then
                         Process.Start(target.AbsoluteUri)
                     End If
                 Catch ex As Exception
