@@ -85,13 +85,11 @@ Public Class Form1
                 End Using
             End If
 
-            Dim filepath As String = path
-
-            If IO.File.Exists(filepath) Then
-                Using reader As New IO.StreamReader(filepath)
+            If IO.File.Exists(path) Then
+                Using reader As New IO.StreamReader(path)
                     While reader.Peek <> -1
                         ' ReadLine keeps empty lines as empty entries.
-                        Me.ListBox1.Items.Add(reader.ReadLine.ToString)
+                        Me.ListBox1.Items.Add(reader.ReadLine)
                     End While
                 End Using
             End If
@@ -112,12 +110,10 @@ Public Class Form1
 
         Try
             Me.ListBox1.Items.Clear()
-            Dim filepath As String = path
-
-            If IO.File.Exists(filepath) Then
-                Using reader As New IO.StreamReader(filepath)
+            If IO.File.Exists(path) Then
+                Using reader As New IO.StreamReader(path)
                     While reader.Peek <> -1
-                        Me.ListBox1.Items.Add(reader.ReadLine.ToString)
+                        Me.ListBox1.Items.Add(reader.ReadLine)
                     End While
                 End Using
             End If
@@ -166,11 +162,9 @@ Public Class Form1
             ' one-second resolution, so two writes in the same second look unchanged.
             If oldfileval = newfileval Then
             Else
-                Dim filenameshort As String
-                filenameshort = Me.TextBox1.Text
                 Try
                     Try
-                        Dim path As String = filenameshort
+                        Dim path As String = Me.TextBox1.Text
                         My.Settings.pathc = path
                         ' The index is not reset here. The wrap on the next show handles a shorter
                         ' list.
@@ -185,12 +179,10 @@ Public Class Form1
                             End Using
                         End If
 
-                        Dim filepath As String = path
-
-                        If IO.File.Exists(filepath) Then
-                            Using reader As New IO.StreamReader(filepath)
+                        If IO.File.Exists(path) Then
+                            Using reader As New IO.StreamReader(path)
                                 While reader.Peek <> -1
-                                    Me.ListBox1.Items.Add(reader.ReadLine.ToString)
+                                    Me.ListBox1.Items.Add(reader.ReadLine)
                                 End While
                             End Using
                         End If
@@ -362,12 +354,10 @@ Public Class Form1
                 End Using
             End If
 
-            Dim filepath As String = path
-
-            If IO.File.Exists(filepath) Then
-                Using reader As New IO.StreamReader(filepath)
+            If IO.File.Exists(path) Then
+                Using reader As New IO.StreamReader(path)
                     While reader.Peek <> -1
-                        Me.ListBox1.Items.Add(reader.ReadLine.ToString)
+                        Me.ListBox1.Items.Add(reader.ReadLine)
                     End While
                 End Using
             End If
