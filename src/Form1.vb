@@ -370,7 +370,7 @@ Public Class Form1
     ''' Holds the content file's last write time as text from the last reload. Nothing means no
     ''' reload has happened yet.
     ''' </summary>
-    Private oldfileval As Object
+    Private oldfileval As String
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         ' Donate Button
