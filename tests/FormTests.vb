@@ -9,18 +9,6 @@ Public Class FormTests
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName)
     End Sub
 
-    Private Shared ReadOnly Property Settings As Tiny_Chunks.My.MySettings
-        Get
-            Return Tiny_Chunks.My.MySettings.Default
-        End Get
-    End Property
-
-    Private Shared ReadOnly Property Forms As Tiny_Chunks.My.MyProject.MyForms
-        Get
-            Return Tiny_Chunks.My.MyProject.Forms
-        End Get
-    End Property
-
     ' Shows Form1 with the given content path saved, so that Form1_Load runs.
     Private Shared Function Start(path As String) As Form1
         Settings.pathc = path
